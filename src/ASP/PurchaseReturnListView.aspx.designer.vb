@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class pharmacystore_purchasereturnlistview_aspx
         Inherits Global.PharmacyStore_PurchaseReturnListView
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -47,13 +48,13 @@ Namespace ASP
         End Sub
 
         Private Sub __RenderContent1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
-            Me.WriteUTF8ResourceString(__w, 0, 5572, True)
+            Me.WriteUTF8ResourceString(__w, 0, 94, True)
             __w.Write(DateTime.Today.ToString("dd MMM yyyy"))
             __w.Write("');" & vbCrLf & vbCrLf & "            $('#txtSelectedDate').val('")
             __w.Write(DateTime.Today.ToString("dd/MM/yyyy"))
-            Me.WriteUTF8ResourceString(__w, 5572, 5472, True)
+            Me.WriteUTF8ResourceString(__w, 94, 44, True)
             __w.Write(Session("StoreCounter"))
-            Me.WriteUTF8ResourceString(__w, 11044, 10437, True)
+            Me.WriteUTF8ResourceString(__w, 138, 669, True)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -165,7 +166,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control4(ByVal __ctrl As Control)
             Dim __parser As IParserAccessor = __ctrl
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(21481, 2628, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(807, 558, True))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -399,22 +400,22 @@ Namespace ASP
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
             showButton = Me.__BuildControlbtnShow()
             __parser.AddParsedSubObject(showButton)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24109, 609, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1365, 238, True))
             itemSearchText = Me.__BuildControltxtItemSearch()
             __parser.AddParsedSubObject(itemSearchText)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24718, 1312, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1603, 37, True))
             itemCodeHidden = Me.__BuildControlhdnItemcode()
             __parser.AddParsedSubObject(itemCodeHidden)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                            </tr>" & vbCrLf & "                        </table>" & vbCrLf & "                    </div>" & vbCrLf & "                        </h1>" & vbCrLf & vbCrLf & "                     " & vbCrLf & "                        " & vbCrLf & "                        "))
             reportDiv = Me.__BuildControldivRpt()
             __parser.AddParsedSubObject(reportDiv)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26030, 489, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1640, 14, True))
             inveDecimalHidden = Me.__BuildControlhdnInveDecimal()
             __parser.AddParsedSubObject(inveDecimalHidden)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "             "))
             qtyDecimalHidden = Me.__BuildControlhdnqtydecimal()
             __parser.AddParsedSubObject(qtyDecimalHidden)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26519, 504, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1654, 112, True))
             cancelledDiv = Me.__BuildControldivCancelled()
             __parser.AddParsedSubObject(cancelledDiv)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div class='SummaryNote Canceled'>" & vbCrLf & "                        Cancelled Returns</div>" & vbCrLf & "                    "))
@@ -429,7 +430,7 @@ Namespace ASP
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
             totalTextHidden = Me.__BuildControlhdnTotTxt()
             __parser.AddParsedSubObject(totalTextHidden)
-            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(27023, 403, True))
+            __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1766, 51, True))
         End Sub
 
         <DebuggerNonUserCode()>
