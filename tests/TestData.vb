@@ -8,15 +8,7 @@ Module TestData
     End Function
 
     Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("PharmacyStore").ConnectionString)
-            connection.Open()
-            Using command As New NpgsqlCommand(sql, connection)
-                For i As Integer = 0 To values.Length - 1
-                    command.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                command.ExecuteNonQuery()
-            End Using
-        End Using
+        GetTable(sql, values)
     End Sub
 
     ' Inserts a purchase return of the store counter and returns its PR No., later ones sorting after;
